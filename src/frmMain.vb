@@ -256,7 +256,7 @@ Public Class frmMain
     End Sub
 
     Private Sub HiqGjithXatetToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HiqGjithXatetToolStripMenuItem.Click
-        For Each tp As System.Windows.Forms.TabPage In TabControl1.TabPages
+        For Each tp As System.Windows.Forms.TabPage In New ArrayList(TabControl1.TabPages)
             If tp.Text = "Info" Then
 
             Else
@@ -301,6 +301,10 @@ Public Class frmMain
             Dim myShredder As New Shredder
             myShredder.ShredFolder(LSOs, 1)
         End If
+    End Sub
+
+    Private Sub frmMain_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+        RemoveLSOonExit()
     End Sub
 
     Private Sub PastroLSOsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PastroLSOsToolStripMenuItem.Click
