@@ -70,7 +70,17 @@ Public Class frmMain
         Dim fd As WebFileDownloader = New WebFileDownloader()
         setEnable(MenuStrip1, False)
         setVisible(pnl, True)
-        fd.DownloadFile("http://www.corvanek.example/xats.txt", FileXats)
+        Try
+            fd.DownloadFile("http://www.corvanek.example/xats.txt", FileXats)
+            setLabel(lblInfo, "")
+        Catch ex As Exception
+            ' The download failed, so there is no list to read: the menu keeps its rooms and the
+            ' status bar shows the error.
+            setLabel(lblInfo, ex.Message)
+            setEnable(MenuStrip1, True)
+            setVisible(pnl, False)
+            Return
+        End Try
         ClearMenu()
         Dim fs As FileStream = New FileStream(FileXats, FileMode.Open, FileAccess.Read)
         Dim sr As StreamReader = New StreamReader(fs)
@@ -79,11 +89,11 @@ Public Class frmMain
         ' therefore stops at the end or at the first blank line, and any lines after a blank line
         ' are ignored.
         While line <> ""
-            ' Each line must be "name,tag". A line without a comma makes parts(1) throw, and text
-            ' after a second comma is dropped. For example, "Lobby,room1" gives the menu item
+            ' Each line must be "name,tag". A line without a comma is skipped, and text after a
+            ' second comma is dropped. For example, "Lobby,room1" gives the menu item
             ' "Lobby" with the tag "room1".
             Dim parts() As String = Split(line, ",")
-            AddMenu(parts(0), parts(1))
+            If parts.Length > 1 Then AddMenu(parts(0), parts(1))
             line = sr.ReadLine
         End While
         fs.Flush()
@@ -104,7 +114,7 @@ Public Class frmMain
         Dim line As String = sr.ReadLine
         While line <> ""
             Dim parts() As String = Split(line, ",")
-            AddMenu(parts(0), parts(1))
+            If parts.Length > 1 Then AddMenu(parts(0), parts(1))
             line = sr.ReadLine
         End While
         fs.Flush()

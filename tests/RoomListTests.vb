@@ -47,4 +47,27 @@ Public Class RoomListTests
         frm.KontrolloPërXATTëReToolStripMenuItem.PerformClick()
         WaitForRooms("C=c")
     End Sub
+
+    <Fact>
+    Sub ALineWithoutACommaIsSkipped()
+        File.WriteAllText(FileXats, "A,a" & vbLf & "Broken" & vbLf & "B,b" & vbLf)
+        Start("A=a;B=b")
+        File.WriteAllText(Path.Combine(Site, "xats.txt"), "C,c" & vbLf & "Broken" & vbLf & "D,d" & vbLf)
+        frm.KontrolloPërXATTëReToolStripMenuItem.PerformClick()
+        WaitForRooms("C=c;D=d")
+    End Sub
+
+    <Fact>
+    Sub AFailedDownloadKeepsTheRoomsAndShowsTheError()
+        File.WriteAllText(FileXats, "Saved,saved" & vbLf)
+        Start("Saved=saved")
+        File.Delete(Path.Combine(Site, "xats.txt"))
+        frm.KontrolloPërXATTëReToolStripMenuItem.PerformClick()
+        WaitFor(Function() frm.lblInfo.Text <> "")
+        WaitForRooms("Saved=saved")
+        File.WriteAllText(Path.Combine(Site, "xats.txt"), "Lobby,lobby" & vbLf)
+        frm.KontrolloPërXATTëReToolStripMenuItem.PerformClick()
+        WaitForRooms("Lobby=lobby")
+        Assert.Equal("", frm.lblInfo.Text)
+    End Sub
 End Class
