@@ -2,7 +2,7 @@ Imports System.IO
 Public Class Shredder
     ''' <summary>
     ''' Overwrites every file under folder, subfolders included, with random bytes, passes times,
-    ''' then deletes the files and the folder tree.
+    ''' then deletes the folder tree.
     ''' </summary>
     Sub ShredFolder(ByVal folder As String, ByVal passes As Integer)
         Dim rnd As New Random
@@ -16,7 +16,6 @@ Public Class Shredder
                     fs.Flush()
                 Next
             End Using
-            File.Delete(f)
         Next
         Directory.Delete(folder, True)
     End Sub
