@@ -243,7 +243,6 @@ Public Class frmMain
                     ' loaded movie before the page goes away.
                     CType(c, AxShockwaveFlash).MovieData = Nothing
                     CType(c, AxShockwaveFlash).Movie = Nothing
-                    CType(c, AxShockwaveFlash).Dispose()
                 End If
                 c.Dispose()
             Next
@@ -274,7 +273,6 @@ Public Class frmMain
                     If TypeOf (c) Is AxShockwaveFlash Then
                         CType(c, AxShockwaveFlash).MovieData = Nothing
                         CType(c, AxShockwaveFlash).Movie = Nothing
-                        CType(c, AxShockwaveFlash).Dispose()
                         c.Dispose()
                     End If
                     tp.Controls.Remove(c)
@@ -367,10 +365,9 @@ Public Class frmMain
     End Sub
 
     Private Sub frmMain_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
-        Dim frm As Form = CType(sender, Form)
         ' When minimized, the window leaves the taskbar and only the tray icon remains. A
         ' double-click on the icon or the Mer Fokusin menu item reverses both.
-        If frm.WindowState = FormWindowState.Minimized Then
+        If Me.WindowState = FormWindowState.Minimized Then
             Me.ShowInTaskbar = False
             Me.NotifyIcon1.Visible = True
 
