@@ -1,7 +1,6 @@
 Imports AxShockwaveFlashObjects
 Imports System.Threading
 Imports System.IO
-Imports System.Environment
 Public Class frmMain
     Delegate Sub EnableDelegate(ByVal obj As Object, ByVal val As Boolean)
     Delegate Sub VisibleDelegate(ByVal obj As Object, ByVal val As Boolean)
